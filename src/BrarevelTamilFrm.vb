@@ -103,7 +103,7 @@ Public Class BrarevelTamilFrm
 
         ' Image.FromFile throws if the picture is missing and keeps the file locked while the
         ' image is alive.
-        Dim img As Image = Image.FromFile(Application.StartupPath & "\Pics\Final__Keyboard.jpg")
+        Dim img As Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Pics", "Final__Keyboard.jpg"))
         Dim backgroundImage As Image
         backgroundImage = img
         Me.Panel2.BackgroundImage = backgroundImage
