@@ -8,6 +8,11 @@ Module KeyboardJammer
     Private Const WH_KEYBOARD_LL As Integer = 13
     Private Const WM_KEYDOWN As Integer = &H100
     Private Const WM_SYSKEYDOWN As Integer = &H104
+    Private Const LLKHF_INJECTED As Integer = &H10
+    Private Const LLKHF_ALTDOWN As Integer = &H20
+    Private Const INPUT_KEYBOARD As Integer = 1
+    Private Const KEYEVENTF_KEYUP As Integer = 2
+    Private Const KEYEVENTF_UNICODE As Integer = 4
     Private Const VK_SHIFT As Integer = &H10
     Private Const VK_CONTROL As Integer = &H11
     Private Const VK_F1 As Integer = &H70
@@ -24,11 +29,47 @@ Module KeyboardJammer
         Public dwExtraInfo As IntPtr
     End Structure
 
+    Private Structure KEYBDINPUT
+        Public wVk As UShort
+        Public wScan As UShort
+        Public dwFlags As Integer
+        Public time As Integer
+        Public dwExtraInfo As IntPtr
+    End Structure
+
+    Private Structure INPUT
+        Public type As Integer
+        Public ki As KEYBDINPUT
+        ' MOUSEINPUT, the largest member of the union, is 8 bytes longer than KEYBDINPUT.
+        Public padding1 As Integer
+        Public padding2 As Integer
+    End Structure
+
     Private Delegate Function LowLevelKeyboardProc(ByVal nCode As Integer, ByVal wParam As IntPtr, ByRef lParam As KBDLLHOOKSTRUCT) As IntPtr
 
     Private Declare Function SetWindowsHookEx Lib "user32" Alias "SetWindowsHookExA" (ByVal idHook As Integer, ByVal lpfn As LowLevelKeyboardProc, ByVal hMod As IntPtr, ByVal dwThreadId As Integer) As IntPtr
     Private Declare Function UnhookWindowsHookEx Lib "user32" (ByVal hhk As IntPtr) As Boolean
     Private Declare Function CallNextHookEx Lib "user32" (ByVal hhk As IntPtr, ByVal nCode As Integer, ByVal wParam As IntPtr, ByRef lParam As KBDLLHOOKSTRUCT) As IntPtr
+    Private Declare Function SendInput Lib "user32" (ByVal nInputs As Integer, ByVal pInputs() As INPUT, ByVal cbSize As Integer) As Integer
+
+    ''' <summary>
+    ''' The text each mode gives a key, the key written as the US keyboard's character for it.
+    ''' "1" is the Tamil typewriter layout, "2" the Bamini layout; keys they leave as in English
+    ''' are not here.
+    ''' </summary>
+    Private ReadOnly Tables As New Dictionary(Of String, Dictionary(Of String, String)) From {
+        {"1", Table("q w e r t y u i o p [ ] \ a s d f g h j k l ; ' z x c v b n m , . / - ` " &
+                    "Q W E R T Y U I O P { } | A S D F G H J K L : "" Z X C V B N M < > ! @ # $ % ^ & _ ~",
+                    "ணு ற ந ச வ ல ர ை டி ி ு ஔ க்ஷ ய ள ன க ப ா த ம ட ் ங ண ஒ உ எ ெ ே அ இ , . / & " &
+                    "ஞு று நு சு கூ லு ரு ஐ டீ ீ ூ ூ ! றா ளு னு கு ழு ழ து மு டு ° ஞ ஹ ஓ ஊ ஏ ஃ சூ ஆ ஈ - ஸ "" % ஜ ு ூ ஷ ஸ்ரீ ;")},
+        {"2", Table("a b c d e f g h i j k l m n o p q r s t u v w x y z ` [ ] \ ; , / = < > @ $ # % ^ & * { _ " &
+                    "A B C D E F G H I J K L M N O P Q R S T U V W X Y Z",
+                    "ய டி உ ன ந க ப ா ை த ம ட அ ெ ழ ி ங ச ள வ ர எ ற ஒ ல ண ஹ ஜ ஸ ஷ ் இ ஃ ஸ்ரீ ஈ , ; கூ சூ மூ டூ ரூ ழூ ு ூ " &
+                    "யு டீ ஊ னு நு கு பு ர் ஐ து மு டு ஆ ே ழு ீ ஞ சு ளு வு ரு ஏ று ஓ லு ணு")}}
+
+    ' Signs typed before their consonant but stored after it.
+    Private Const PrefixSigns As String = "ெேை"
+    Private ReadOnly OemKeys() As Integer = {&HBA, &HBB, &HBC, &HBD, &HBE, &HBF, &HC0, &HDB, &HDC, &HDD, &HDE}
 
     ' The delegate is kept here so that it lives as long as the hook that calls it.
     Private HookProc As LowLevelKeyboardProc
@@ -38,6 +79,8 @@ Module KeyboardJammer
     Private CtrlDown As Boolean
     ' Keys whose key-down the hook swallowed: their key-up goes no further either.
     Private ReadOnly Swallowed As New HashSet(Of Integer)
+    ' A sign from PrefixSigns waiting for the next key.
+    Private Held As String = ""
 
     Public Sub Jam()
         Form = My.Forms.BrarevelTamilFrm
@@ -62,7 +105,7 @@ Module KeyboardJammer
             End Select
             If Not down Then
                 If Swallowed.Remove(vk) Then Return New IntPtr(1)
-            ElseIf Hotkey(vk) Then
+            ElseIf Hotkey(vk) OrElse Typed(vk, lParam.flags) Then
                 Swallowed.Add(vk)
                 Return New IntPtr(1)
             End If
@@ -80,6 +123,63 @@ Module KeyboardJammer
         If button Is Nothing Then Return False
         Form.Invoke(New MethodInvoker(Sub() button.Checked = True))
         Return True
+    End Function
+
+    ''' <summary>
+    ''' Sends the text that the checked mode's table gives the key. A sign from PrefixSigns is held
+    ''' and sent after the consonant that the next key begins with, or before that key's text.
+    ''' </summary>
+    Private Function Typed(ByVal vk As Integer, ByVal flags As Integer) As Boolean
+        If CtrlDown OrElse (flags And (LLKHF_INJECTED Or LLKHF_ALTDOWN)) <> 0 Then Return False
+        Dim table As Dictionary(Of String, String) = Nothing
+        Dim text As String = Nothing
+        Dim key As String = UsKey(vk, ShiftDown)
+        Dim mode As String = CStr(Form.Invoke(New Func(Of String)(Function() Form.KeyType.Text)))
+        If key Is Nothing OrElse Not Tables.TryGetValue(mode, table) OrElse Not table.TryGetValue(key, text) Then Return False
+        If text.Length = 1 AndAlso PrefixSigns.Contains(text) Then
+            Send(Held)
+            Held = text
+        Else
+            Send(text.Insert(If(text(0) >= "க"c AndAlso text(0) <= "ஹ"c, 1, 0), Held))
+            Held = ""
+        End If
+        Return True
+    End Function
+
+    ''' <summary>The US keyboard's character for a virtual-key code, or Nothing.</summary>
+    Private Function UsKey(ByVal vk As Integer, ByVal shift As Boolean) As String
+        Select Case vk
+            Case &H41 To &H5A
+                Return If(shift, ChrW(vk), Char.ToLower(ChrW(vk))).ToString()
+            Case &H30 To &H39
+                Return If(shift, ")!@#$%^&*("(vk - &H30), ChrW(vk)).ToString()
+        End Select
+        Dim i As Integer = Array.IndexOf(OemKeys, vk)
+        If i < 0 Then Return Nothing
+        Return If(shift, ":+<_>?~{|}""", ";=,-./`[\]'")(i).ToString()
+    End Function
+
+    ''' <summary>Sends each character as a Unicode key-down and key-up.</summary>
+    Private Sub Send(ByVal text As String)
+        Dim inputs As New List(Of INPUT)
+        For Each c As Char In text
+            For Each flags As Integer In {KEYEVENTF_UNICODE, KEYEVENTF_UNICODE Or KEYEVENTF_KEYUP}
+                Dim input As New INPUT With {.type = INPUT_KEYBOARD}
+                input.ki.wScan = CUShort(AscW(c))
+                input.ki.dwFlags = flags
+                inputs.Add(input)
+            Next
+        Next
+        If inputs.Count > 0 Then SendInput(inputs.Count, inputs.ToArray(), Runtime.InteropServices.Marshal.SizeOf(GetType(INPUT)))
+    End Sub
+
+    Private Function Table(ByVal keys As String, ByVal texts As String) As Dictionary(Of String, String)
+        Dim result As New Dictionary(Of String, String)
+        Dim text() As String = texts.Split(" "c)
+        For Each key As String In keys.Split(" "c)
+            result.Add(key, text(result.Count))
+        Next
+        Return result
     End Function
 
 End Module

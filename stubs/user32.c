@@ -2,11 +2,11 @@
  * It is a device, not a port: the keyboard and the window that has the focus. It keeps the
  * low-level keyboard hook and plays each keystroke through it as Windows does (key-down then
  * key-up, with the US keyboard's virtual-key codes and Shift pressed around a shifted
- * character); a key-down that the hook lets through gives its character to the focused window.
- * Keys come from lines on standard input (read on a thread of its own, started by the first
- * SetWindowsHookExA; each line's received text is written to standard output) or from TypeKeys,
- * for the tests. In both, "^" makes the next key a Ctrl combination ("^F2" is Ctrl+F2) and "^^"
- * types "^". */
+ * character); a key-down that the hook lets through, and each Unicode key-down that SendInput
+ * sends, gives its character to the focused window. Keys come from lines on standard input
+ * (read on a thread of its own, started by the first SetWindowsHookExA; each line's received
+ * text is written to standard output) or from TypeKeys, for the tests. In both, "^" makes the
+ * next key a Ctrl combination ("^F2" is Ctrl+F2, F1 to F9) and "^^" types "^". */
 #include <ctype.h>
 #include <pthread.h>
 #include <stdint.h>
@@ -14,10 +14,13 @@
 #include <string.h>
 
 typedef struct { uint32_t vkCode, scanCode, flags, time; uintptr_t dwExtraInfo; } KBDLLHOOKSTRUCT;
+typedef struct { uint16_t wVk, wScan; uint32_t dwFlags, time; uintptr_t dwExtraInfo; } KEYBDINPUT;
+typedef struct { int32_t dx, dy; uint32_t mouseData, dwFlags, time; uintptr_t dwExtraInfo; } MOUSEINPUT;
+typedef struct { uint32_t type; union { MOUSEINPUT mi; KEYBDINPUT ki; } u; } INPUT;
 typedef intptr_t (*HOOKPROC)(int nCode, uintptr_t wParam, KBDLLHOOKSTRUCT *lParam);
 
 enum { WH_KEYBOARD_LL = 13, WM_KEYDOWN = 0x100, WM_KEYUP = 0x101, LLKHF_UP = 0x80,
-       VK_LSHIFT = 0xA0, VK_LCONTROL = 0xA2, VK_F1 = 0x70, FOCUSED_SIZE = 4096 };
+       INPUT_KEYBOARD = 1, KEYEVENTF_KEYUP = 2, KEYEVENTF_UNICODE = 4, VK_LSHIFT = 0xA0, VK_LCONTROL = 0xA2, VK_F1 = 0x70, FOCUSED_SIZE = 4096 };
 
 static HOOKPROC hook;
 static uint16_t focused[FOCUSED_SIZE]; /* what the focused window received */
@@ -64,11 +67,9 @@ static void type_keys(const char *s)
     while (*s) {
         if (s[0] != '^' || !s[1] || s[1] == '^') { type_char(*s, 0); s += (s[0] == '^' && s[1]) ? 2 : 1; continue; }
         play(VK_LCONTROL, 0);
-        if (s[1] == 'F' && isdigit((unsigned char)s[2])) {
-            int n = s[2] - '0';
+        if (s[1] == 'F' && s[2] >= '1' && s[2] <= '9') {
+            stroke(VK_F1 + s[2] - '1', 0);
             s += 3;
-            if (isdigit((unsigned char)*s)) n = n * 10 + (*s++ - '0');
-            stroke(VK_F1 + n - 1, 0);
         } else {
             type_char(s[1], 1);
             s += 2;
@@ -118,6 +119,18 @@ intptr_t CallNextHookEx(void *hhk, int nCode, uintptr_t wParam, KBDLLHOOKSTRUCT 
 {
     (void)hhk; (void)nCode; (void)wParam; (void)lParam;
     return 0; /* no other hook */
+}
+
+/* The focused window receives the character of each Unicode key-down. Like Windows, nothing is
+ * sent when cbSize is not the size of INPUT. */
+unsigned SendInput(unsigned nInputs, const INPUT *pInputs, int cbSize)
+{
+    if (cbSize != (int)sizeof(INPUT)) return 0;
+    for (unsigned i = 0; i < nInputs; i++)
+        if (pInputs[i].type == INPUT_KEYBOARD &&
+            (pInputs[i].u.ki.dwFlags & (KEYEVENTF_UNICODE | KEYEVENTF_KEYUP)) == KEYEVENTF_UNICODE)
+            receive(pInputs[i].u.ki.wScan);
+    return nInputs;
 }
 
 /* The stand-in's own: types keys through the hook and copies what the focused window received

@@ -89,4 +89,21 @@ Public Class FormTests
         Assert.Equal("abc", Typed("abc"))
     End Sub
 
+    <Fact>
+    Public Sub UnicodeModesTypeTamil()
+        Assert.Equal("தமிழ்", Typed("^F2jkpo;"))
+        Assert.Equal("அம்மா தமிழ்", Typed("^F1mk;kh jkpH;"))
+    End Sub
+
+    <Fact>
+    Public Sub PrefixSignsComeAfterTheirConsonant()
+        Assert.Equal("கொ".Normalize(Text.NormalizationForm.FormD), Typed("^F1bfh"))
+        Assert.Equal("ெஅ", Typed("bm"))
+    End Sub
+
+    <Fact>
+    Public Sub KeysOutsideTheTableAndCtrlCombinationsPassThrough()
+        Assert.Equal("1" & ChrW(1), Typed("^F21^a"))
+    End Sub
+
 End Class
