@@ -52,20 +52,34 @@ Module KeyboardJammer
     Private Declare Function CallNextHookEx Lib "user32" (ByVal hhk As IntPtr, ByVal nCode As Integer, ByVal wParam As IntPtr, ByRef lParam As KBDLLHOOKSTRUCT) As IntPtr
     Private Declare Function SendInput Lib "user32" (ByVal nInputs As Integer, ByVal pInputs() As INPUT, ByVal cbSize As Integer) As Integer
 
+    ' The typewriter layout's keys, written as the US keyboard's characters for them.
+    Private Const TypewriterKeys As String = "q w e r t y u i o p [ ] \ a s d f g h j k l ; ' z x c v b n m , . / - ` " &
+        "Q W E R T Y U I O P { } | A S D F G H J K L : "" Z X C V B N M < > ! @ # $ % ^ & _ ~"
+
+    ' The TAM encoding's codes for the typewriter layout's glyphs, in the order of TypewriterKeys.
+    Private Const TamCodes As String = "B5 F8 EF EA F5 F4 F3 AC AE A4 A7 E5+F7 FE F2 F7 F9 E8 F0 A3 EE F1 EC A2 E9 ED E5 E0 E2 AA AB DC DE 2C 2E 2F 26 " &
+        "B3 C1 B8 B2 C3 BD BC E4 AF A6 A8 A8 21 F8+A3 C0 C2 B0 BF F6 B6 BA B4 -- EB FD E6 E1 E3 E7 C5 DD DF 2D FA 22 25 FC A7 A8 FB FF 3B"
+
     ''' <summary>
     ''' The text each mode gives a key, the key written as the US keyboard's character for it.
     ''' "1" is the Tamil typewriter layout, "2" the Bamini layout; keys they leave as in English
-    ''' are not here.
+    ''' are not here. The font modes give the typewriter layout's glyphs as the codes of their
+    ''' family (LT_TM fonts the TAM encoding, ANU/RGB/STMZ fonts the STMZH chart); no chart of the
+    ''' KA fonts is known here, so they have the TAM codes.
     ''' </summary>
     Private ReadOnly Tables As New Dictionary(Of String, Dictionary(Of String, String)) From {
-        {"1", Table("q w e r t y u i o p [ ] \ a s d f g h j k l ; ' z x c v b n m , . / - ` " &
-                    "Q W E R T Y U I O P { } | A S D F G H J K L : "" Z X C V B N M < > ! @ # $ % ^ & _ ~",
+        {"1", Table(TypewriterKeys,
                     "ணு ற ந ச வ ல ர ை டி ி ு ஔ க்ஷ ய ள ன க ப ா த ம ட ் ங ண ஒ உ எ ெ ே அ இ , . / & " &
                     "ஞு று நு சு கூ லு ரு ஐ டீ ீ ூ ூ ! றா ளு னு கு ழு ழ து மு டு ° ஞ ஹ ஓ ஊ ஏ ஃ சூ ஆ ஈ - ஸ "" % ஜ ு ூ ஷ ஸ்ரீ ;")},
         {"2", Table("a b c d e f g h i j k l m n o p q r s t u v w x y z ` [ ] \ ; , / = < > @ $ # % ^ & * { _ " &
                     "A B C D E F G H I J K L M N O P Q R S T U V W X Y Z",
                     "ய டி உ ன ந க ப ா ை த ம ட அ ெ ழ ி ங ச ள வ ர எ ற ஒ ல ண ஹ ஜ ஸ ஷ ் இ ஃ ஸ்ரீ ஈ , ; கூ சூ மூ டூ ரூ ழூ ு ூ " &
-                    "யு டீ ஊ னு நு கு பு ர் ஐ து மு டு ஆ ே ழு ீ ஞ சு ளு வு ரு ஏ று ஓ லு ணு")}}
+                    "யு டீ ஊ னு நு கு பு ர் ஐ து மு டு ஆ ே ழு ீ ஞ சு ளு வு ரு ஏ று ஓ லு ணு")},
+        {"LT", Table(TypewriterKeys, Codes(TamCodes))},
+        {"BRAREVEL_KA", Table(TypewriterKeys, Codes(TamCodes))},
+        {"BRAREVEL_ANU", Table(TypewriterKeys, Codes(
+            "62 C5 E5 C4 6B E9 AB E7 BD -- -- CE+65 B3 42 65 AA EF C3 56 3E 5C A6 -- F4 F0 CE 63 A8 D8 BC B6 D6 2C 2E 2F 26 " &
+            "-- AE 4F B7 ED 4B F2 6E CF -- -- -- 21 C5+56 D3 D0 7A BF 77 6D 78 7C -- 51 C7 7B BB B0 E0 F3 67 7E 2D 76 22 25 DB -- -- AD 70 3B"))}}
 
     ' Signs typed before their consonant but stored after it.
     Private Const PrefixSigns As String = "ெேை"
@@ -176,10 +190,17 @@ Module KeyboardJammer
     Private Function Table(ByVal keys As String, ByVal texts As String) As Dictionary(Of String, String)
         Dim result As New Dictionary(Of String, String)
         Dim text() As String = texts.Split(" "c)
-        For Each key As String In keys.Split(" "c)
-            result.Add(key, text(result.Count))
+        Dim key() As String = keys.Split(" "c)
+        For i As Integer = 0 To key.Length - 1
+            If text(i) <> "" Then result.Add(key(i), text(i))
         Next
         Return result
+    End Function
+
+    ''' <summary>The characters with the given hex codes: "E5+F7" is two, "--" none.</summary>
+    Private Function Codes(ByVal hex As String) As String
+        Return String.Join(" ", hex.Split(" "c).Select(Function(glyph) String.Concat(
+            glyph.Split("+"c).Where(Function(code) code <> "--").Select(Function(code) ChrW(Convert.ToInt32(code, 16))))))
     End Function
 
 End Module

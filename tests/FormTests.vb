@@ -106,4 +106,13 @@ Public Class FormTests
         Assert.Equal("1" & ChrW(1), Typed("^F21^a"))
     End Sub
 
+    <Fact>
+    Public Sub FontModesSendTheirFamilysCodes()
+        Dim codes As Func(Of Integer(), String) = Function(c) String.Concat(c.Select(Function(code) ChrW(code)))
+        Assert.Equal(codes({&HF1, &HA3, &HB4}), Typed("^F5khL"))
+        Assert.Equal(codes({&HF1, &HA3, &HB4}), Typed("^F6khL"))
+        Assert.Equal(codes({&H5C, &H56, &H7C}), Typed("^F7khL"))
+        Assert.Equal("khL", Typed("^F8khL"))
+    End Sub
+
 End Class
