@@ -148,8 +148,8 @@ Module KeyboardJammer
         Dim table As Dictionary(Of String, String) = Nothing
         Dim text As String = Nothing
         Dim key As String = UsKey(vk, ShiftDown)
-        Dim mode As String = CStr(Form.Invoke(New Func(Of String)(Function() Form.KeyType.Text)))
-        If key Is Nothing OrElse Not Tables.TryGetValue(mode, table) OrElse Not table.TryGetValue(key, text) Then Return False
+        If key Is Nothing OrElse Not Tables.TryGetValue(CStr(Form.Invoke(New Func(Of String)(Function() Form.KeyType.Text))), table) OrElse
+            Not table.TryGetValue(key, text) Then Return False
         If text.Length = 1 AndAlso PrefixSigns.Contains(text) Then
             Send(Held)
             Held = text
