@@ -106,6 +106,7 @@ Public Class BrarevelTamilFrm
         Dim img As Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Pics", "Final__Keyboard.jpg"))
         Dim backgroundImage As Image
         backgroundImage = img
+        If Me.Panel2.BackgroundImage IsNot Nothing Then Me.Panel2.BackgroundImage.Dispose()
         Me.Panel2.BackgroundImage = backgroundImage
         Me.Panel2.BackgroundImage = backgroundImage
 
@@ -240,7 +241,7 @@ Public Class BrarevelTamilFrm
         GP.AddArc(New Rectangle(btn.Width - 20, 0, 20, 20), -90, 90)
         GP.AddLine(btn.Width, 20, btn.Width, btn.Height - 10)
         GP.AddArc(New Rectangle(btn.Width - 25, btn.Height - 25, 25, 25), 0, 90)
-        GP.AddLine(btn.Width - 10, btn.Width, 20, btn.Height)
+        GP.AddLine(btn.Width - 10, btn.Height, 20, btn.Height)
         GP.AddArc(New Rectangle(0, btn.Height - 20, 20, 20), 90, 90)
         GP.CloseFigure()
 
