@@ -104,11 +104,8 @@ Public Class BrarevelTamilFrm
         ' Image.FromFile throws if the picture is missing and keeps the file locked while the
         ' image is alive.
         Dim img As Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Pics", "Final__Keyboard.jpg"))
-        Dim backgroundImage As Image
-        backgroundImage = img
         If Me.Panel2.BackgroundImage IsNot Nothing Then Me.Panel2.BackgroundImage.Dispose()
-        Me.Panel2.BackgroundImage = backgroundImage
-        Me.Panel2.BackgroundImage = backgroundImage
+        Me.Panel2.BackgroundImage = img
 
         ' Resize before SetFormPosition, because the position is computed from the current Width
         ' and Height.
@@ -150,9 +147,9 @@ Public Class BrarevelTamilFrm
 
 
         ' Set form position
-        Dim left As Long = My.Computer.Screen.WorkingArea.Right - 2 - Me.Width
-        Dim top As Long = My.Computer.Screen.WorkingArea.Bottom - 2 - Me.Height
-        Me.Location = New Point(CInt(left), CInt(top))
+        Dim left As Integer = My.Computer.Screen.WorkingArea.Right - 2 - Me.Width
+        Dim top As Integer = My.Computer.Screen.WorkingArea.Bottom - 2 - Me.Height
+        Me.Location = New Point(left, top)
     End Sub
 
     Private Sub Panel2_Paint(sender As System.Object, e As System.Windows.Forms.PaintEventArgs) Handles Panel2.Paint
@@ -190,7 +187,7 @@ Public Class BrarevelTamilFrm
     End Sub
 
     Private Sub TextBox1_DoubleClick(sender As Object, e As System.EventArgs) Handles TextBox1.DoubleClick
-        TextBox1.Text = CpuId().ToString
+        TextBox1.Text = CpuId()
     End Sub
 
     Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox1.TextChanged
