@@ -27,18 +27,18 @@ Public Class BrarevelTamilFrm
     ''' Jam is paired with the window handle's lifetime, so UnJam runs when the handle is destroyed.
     ''' A recreated handle triggers Jam again.
     ''' </summary>
-    Private Sub TamilUnicode_HandleCreated(ByVal sender As Object, _
-                                         ByVal e As System.EventArgs) _
-                                         Handles Me.HandleCreated
+    Private Sub BrarevelTamilFrm_HandleCreated(ByVal sender As Object, _
+                                             ByVal e As System.EventArgs) _
+                                             Handles Me.HandleCreated
         KeyboardJammer.Jam()
     End Sub
 
-    Private Sub TamilUnicode_HandleDestroyed(ByVal sender As Object, _
-                                           ByVal e As System.EventArgs) _
-                                           Handles Me.HandleDestroyed
+    Private Sub BrarevelTamilFrm_HandleDestroyed(ByVal sender As Object, _
+                                               ByVal e As System.EventArgs) _
+                                               Handles Me.HandleDestroyed
         KeyboardJammer.UnJam()
     End Sub
-    Private Sub TamilUnicode_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BrarevelTamilFrm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         ' IsInRole(Administrator) is true only for an elevated token. Without it, End stops the
@@ -77,7 +77,7 @@ Public Class BrarevelTamilFrm
     ''' CheckedChanged raised by the button being unchecked is ignored, so KeyType always holds the
     ''' last checked mode.
     ''' </summary>
-    Private Sub BtnLT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOff.CheckedChanged
+    Private Sub BtnOff_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOff.CheckedChanged
         If btnOff.Checked = True Then
             Me.KeyType.Text = "0"
         End If
@@ -123,13 +123,13 @@ Public Class BrarevelTamilFrm
         Me.InitializeComponent()
         Me.Panel2.Visible = False
     End Sub
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' This uses the default Registration instance, so repeated clicks reuse one form while it
         ' stays open. The form opened at load is a separate instance.
         Registration.Show()
     End Sub
 
-    Private Sub Panel2_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel2.Click
+    Private Sub Panel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel2.Click
         Me.Panel2.Visible = False
         Me.Panel1.Visible = True
         ' Restores the compact size, then re-anchors it to the corner.
@@ -180,7 +180,7 @@ Public Class BrarevelTamilFrm
 
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles BtnBrarevelLt.CheckedChanged
+    Private Sub BtnBrarevelLt_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles BtnBrarevelLt.CheckedChanged
         If BtnBrarevelLt.Checked = True Then
             Me.KeyType.Text = "LT"
         End If
