@@ -60,6 +60,9 @@ Module KeyboardJammer
     Private Const TamCodes As String = "B5 F8 EF EA F5 F4 F3 AC AE A4 A7 E5+F7 FE F2 F7 F9 E8 F0 A3 EE F1 EC A2 E9 ED E5 E0 E2 AA AB DC DE 2C 2E 2F 26 " &
         "B3 C1 B8 B2 C3 BD BC E4 AF A6 A8 A8 21 F8+A3 C0 C2 B0 BF F6 B6 BA B4 -- EB FD E6 E1 E3 E7 C5 DD DF 2D FA 22 25 FC A7 A8 FB FF 3B"
 
+    ' The LT_TM fonts' table, which the KA fonts share.
+    Private ReadOnly TamTable As Dictionary(Of String, String) = Table(TypewriterKeys, Codes(TamCodes))
+
     ''' <summary>
     ''' The text each mode gives a key, the key written as the US keyboard's character for it.
     ''' "1" is the Tamil typewriter layout, "2" the Bamini layout; keys they leave as in English
@@ -75,8 +78,8 @@ Module KeyboardJammer
                     "A B C D E F G H I J K L M N O P Q R S T U V W X Y Z",
                     "ய டி உ ன ந க ப ா ை த ம ட அ ெ ழ ி ங ச ள வ ர எ ற ஒ ல ண ஹ ஜ ஸ ஷ ் இ ஃ ஸ்ரீ ஈ , ; கூ சூ மூ டூ ரூ ழூ ு ூ " &
                     "யு டீ ஊ னு நு கு பு ர் ஐ து மு டு ஆ ே ழு ீ ஞ சு ளு வு ரு ஏ று ஓ லு ணு")},
-        {"LT", Table(TypewriterKeys, Codes(TamCodes))},
-        {"BRAREVEL_KA", Table(TypewriterKeys, Codes(TamCodes))},
+        {"LT", TamTable},
+        {"BRAREVEL_KA", TamTable},
         {"BRAREVEL_ANU", Table(TypewriterKeys, Codes(
             "62 C5 E5 C4 6B E9 AB E7 BD -- -- CE+65 B3 42 65 AA EF C3 56 3E 5C A6 -- F4 F0 CE 63 A8 D8 BC B6 D6 2C 2E 2F 26 " &
             "-- AE 4F B7 ED 4B F2 6E CF -- -- -- 21 C5+56 D3 D0 7A BF 77 6D 78 7C -- 51 C7 7B BB B0 E0 F3 67 7E 2D 76 22 25 DB -- -- AD 70 3B"))}}
